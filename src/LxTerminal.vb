@@ -133,8 +133,8 @@ Public Class LxTerminal
 
     ''' <summary>
     ''' Parsing works on the last 25 characters of the whole log, not on this chunk alone. A reply
-    ''' split over two reads is found once its end has arrived. If the tail holds both "}" and "]",
-    ''' both handlers run.
+    ''' split over two reads is found once its end has arrived in this chunk. If the chunk holds both
+    ''' "}" and "]", both handlers run.
     ''' </summary>
     Private Sub ReceiveText()
 
@@ -166,7 +166,7 @@ Public Class LxTerminal
 
             LenQuerung = Microsoft.VisualBasic.Len(response)
 
-            LenEmpfang = InStrRev(response, "}") 'Suche }
+            LenEmpfang = InStrRev(System.Text.Encoding.Default.GetString(b), "}") 'Suche }
             System.Threading.Thread.Sleep(50)
 
             If LenEmpfang > 0 Then
@@ -177,7 +177,7 @@ Public Class LxTerminal
                 rueckgabe = empfang1
                 Me.Invoke(New EventHandler(AddressOf ReceiveKlammer))
             End If
-            LenEmpfang = InStrRev(response, "]") 'Suche ]
+            LenEmpfang = InStrRev(System.Text.Encoding.Default.GetString(b), "]") 'Suche ]
             System.Threading.Thread.Sleep(50)
 
             If LenEmpfang > 0 Then

@@ -69,6 +69,10 @@ Public Class ReceiveTests
             Assert.True(Terminal.WaitFor(Function() t.Form.TextBox3.Text = "D = 5"))
             Assert.Contains("*d5", t.DeviceLog)
             Assert.Equal({"ml/min", "DIN 1343", "Steuerzeichen", "LFT3"}, {t.Form.TextBox2.Text, t.Form.TextBox4.Text, t.Form.TextBox6.Text, t.Form.Label9.Text})
+            ' A second reply leaves the block's "}" in the tail but its "{" out of it.
+            t.Form.ComboBox4.SelectedIndex = 1
+            Assert.True(Terminal.WaitFor(Function() t.Form.TextBox4.Text = "DIN 102"))
+            Assert.Equal({"ml/min", "D = 5", "Niedrige Auflösung", "Steuerzeichen"}, {t.Form.TextBox2.Text, t.Form.TextBox3.Text, t.Form.TextBox5.Text, t.Form.TextBox6.Text})
         End Using
     End Sub
 
