@@ -41,7 +41,7 @@ Public Class LxTerminal
     Private rueck As Byte
 
 
-    Private Sub LFT3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub LxTerminal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim port As String
         For Each port In My.Computer.Ports.SerialPortNames
             ComboBox1.Items.Add(port)
@@ -50,7 +50,7 @@ Public Class LxTerminal
 
     End Sub
 
-    Private Sub LFT3_unload(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
+    Private Sub LxTerminal_FormClosing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
 
         TextBox1.Clear()
         If SerialPort1.IsOpen = True Then
