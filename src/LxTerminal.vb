@@ -189,20 +189,20 @@ Public Class LxTerminal
                 Me.Invoke(New EventHandler(AddressOf ReceiveKlammer2))
             End If
 
-            Dim rightSemikolon As Integer
+            Dim rightLeerzeichen As Integer
             Dim leftSemikolon As Integer
-            Dim LenSemikolon As Integer
-            LenSemikolon = InStrRev(response, ":") 'Suche :
-            ' With no ":" in the tail, LenSemikolon is 0, and parsing runs on all but the first
+            Dim LenDoppelpunkt As Integer
+            LenDoppelpunkt = InStrRev(response, ":") 'Suche :
+            ' With no ":" in the tail, LenDoppelpunkt is 0, and parsing runs on all but the first
             ' character.
-            LenQuerung = LenQuerung - LenSemikolon - 1
+            LenQuerung = LenQuerung - LenDoppelpunkt - 1
             If LenQuerung > 0 Then
 
 
                 empfang1 = Microsoft.VisualBasic.Right(response, LenQuerung)
-                rightSemikolon = InStrRev(empfang1, " ") 'Suche Leerzeichen von rechts
+                rightLeerzeichen = InStrRev(empfang1, " ") 'Suche Leerzeichen von rechts
                 LenQuerung = Microsoft.VisualBasic.Len(empfang1)
-                LenQuerung = LenQuerung - rightSemikolon
+                LenQuerung = LenQuerung - rightLeerzeichen
                 empfang = Microsoft.VisualBasic.Right(empfang1, LenQuerung)
                 leftSemikolon = InStrRev(empfang, ";") 'suche Semikolon von rechts
                 ' With no ";" after the last blank, leftSemikolon stays 0 and the unit shown is
@@ -216,7 +216,7 @@ Public Class LxTerminal
                 ' From the example this is "12.34 " with its trailing blank, which IsNumeric still
                 ' accepts. The unit is always overwritten, but the value changes only when
                 ' numeric.
-                empfang = Microsoft.VisualBasic.Left(empfang1, rightSemikolon)
+                empfang = Microsoft.VisualBasic.Left(empfang1, rightLeerzeichen)
                 If IsNumeric(empfang) Then
 
                     RichTextBox1.SelectionAlignment = HorizontalAlignment.Right
