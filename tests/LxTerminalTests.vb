@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 Imports Xunit
 
-' Jobs 1 and 2: the COM list.
+' The COM list.
 Public Class PortListTests
 
     <Fact>
@@ -22,7 +22,7 @@ Public Class PortListTests
 
 End Class
 
-' Jobs 4 to 9: starting a port and what the device sends back.
+' Starting a port and what the device sends back.
 Public Class ReceiveTests
 
     <Theory>
@@ -103,7 +103,7 @@ Public Class ReceiveTests
 
 End Class
 
-' Jobs 10 to 12: what the program sends.
+' What the program sends.
 Public Class SendTests
 
     <Fact>
